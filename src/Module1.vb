@@ -14,7 +14,7 @@ Module Module1
 
     Public Declare Function PostMessage Lib "user32" Alias "PostMessageA" (ByVal hwnd As IntPtr, ByVal wmsg As IntPtr, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
     Public Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As IntPtr, ByVal wMsg As IntPtr, ByVal wParam As IntPtr, ByVal lParam As String) As IntPtr
-    Public Declare Function FindWindow Lib "user32" Alias "FindWindowA" (ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
+    Public Declare Function FindWindow Lib "user32" Alias "FindWindowA" (<MarshalAs(UnmanagedType.LPStr)> ByVal lpClassName As String, ByVal lpWindowName As String) As IntPtr
     Public Declare Function RegisterWindowMessage Lib "user32" Alias "RegisterWindowMessageA" (ByVal lpString As String) As IntPtr
     Public Declare Function CallWindowProc Lib "user32" Alias "CallWindowProcA" (ByVal lpPrevWndFunc As Integer, ByVal hwnd As Integer, ByVal msg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
@@ -50,6 +50,13 @@ Module Module1
                 frmMain.Label2.Text = "Attempting connection with " & tBuffer ' connects to Logger32 per call above...both go to Logger32...Logger32 1 is for CheckCntry
             End If
         End With
+    End Sub
+
+    ''' <summary>
+    ''' frmCheckLocation calls this after each Dom/Dx choice. No list in this program depends on
+    ''' that choice, so this is the smallest member its callers need and does nothing.
+    ''' </summary>
+    Public Sub swapList(ByVal listIndex As Integer)
     End Sub
 
 End Module

@@ -62,6 +62,10 @@ Partial Class frmMain
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.Timer2 = New System.Windows.Forms.Timer(Me.components)
+        Me.lblCPMTimer = New System.Windows.Forms.Label()
+        Me.lblSprintTimer = New System.Windows.Forms.Label()
+        Me.TimerCPM = New System.Windows.Forms.Timer(Me.components)
+        Me.radSPRINT = New System.Windows.Forms.RadioButton()
         Me.ContextMenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -350,12 +354,43 @@ Partial Class frmMain
         '
         Me.Timer2.Interval = 5000
         '
+        'lblCPMTimer
+        '
+        Me.lblCPMTimer.AutoSize = True
+        Me.lblCPMTimer.Location = New System.Drawing.Point(220, 192)
+        Me.lblCPMTimer.Name = "lblCPMTimer"
+        Me.lblCPMTimer.Size = New System.Drawing.Size(73, 15)
+        Me.lblCPMTimer.TabIndex = 22
+        Me.lblCPMTimer.Text = "000:00:00"
+        '
+        'lblSprintTimer
+        '
+        Me.lblSprintTimer.AutoSize = True
+        Me.lblSprintTimer.Location = New System.Drawing.Point(220, 212)
+        Me.lblSprintTimer.Name = "lblSprintTimer"
+        Me.lblSprintTimer.Size = New System.Drawing.Size(73, 15)
+        Me.lblSprintTimer.TabIndex = 23
+        Me.lblSprintTimer.Text = "000:00:00"
+        '
+        'radSPRINT
+        '
+        Me.radSPRINT.AutoSize = True
+        Me.radSPRINT.Location = New System.Drawing.Point(220, 232)
+        Me.radSPRINT.Name = "radSPRINT"
+        Me.radSPRINT.Size = New System.Drawing.Size(66, 19)
+        Me.radSPRINT.TabIndex = 24
+        Me.radSPRINT.Text = "SPRINT"
+        Me.radSPRINT.UseVisualStyleBackColor = True
+        '
         'frmMain
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 15.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(864, 389)
         Me.ControlBox = False
+        Me.Controls.Add(Me.radSPRINT)
+        Me.Controls.Add(Me.lblSprintTimer)
+        Me.Controls.Add(Me.lblCPMTimer)
         Me.Controls.Add(Me.TextBox4)
         Me.Controls.Add(Me.TextBox3)
         Me.Controls.Add(Me.Label6)
@@ -425,5 +460,9 @@ Partial Class frmMain
     Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Timer2 As System.Windows.Forms.Timer
     Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblCPMTimer As System.Windows.Forms.Label
+    Friend WithEvents lblSprintTimer As System.Windows.Forms.Label
+    Friend WithEvents TimerCPM As System.Windows.Forms.Timer
+    Friend WithEvents radSPRINT As System.Windows.Forms.RadioButton
 
 End Class
