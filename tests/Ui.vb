@@ -3,7 +3,7 @@ Imports System.Runtime.ExceptionServices
 
 ''' <summary>
 ''' Runs every test on one thread that owns all the forms, as the program's own thread does, and
-''' starts the program there through Program.Application.
+''' starts the program there through its own My.Application.
 ''' </summary>
 Public Module Ui
 
@@ -23,19 +23,23 @@ Public Module Ui
         Return thread
     End Function
 
+    Private stuck As Boolean
+
+    ''' <summary>Runs the body on the UI thread; a body that never ends fails this test and the rest.</summary>
     Public Sub OnUi(body As Action)
+        If stuck Then Throw New TimeoutException("The UI thread is stuck in an earlier test.")
         Dim failure As ExceptionDispatchInfo = Nothing
-        Using done As New ManualResetEventSlim()
-            work.Add(Sub()
-                         Try
-                             body()
-                         Catch ex As Exception
-                             failure = ExceptionDispatchInfo.Capture(ex)
-                         End Try
-                         done.Set()
-                     End Sub)
-            done.Wait()
-        End Using
+        Dim done As New ManualResetEventSlim()
+        work.Add(Sub()
+                     Try
+                         body()
+                     Catch ex As Exception
+                         failure = ExceptionDispatchInfo.Capture(ex)
+                     End Try
+                     done.Set()
+                 End Sub)
+        stuck = Not done.Wait(60000)
+        If stuck Then Throw New TimeoutException("The test did not end.")
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
@@ -49,10 +53,6 @@ Public Module Ui
         Return condition()
     End Function
 
-    Public Sub Pump(milliseconds As Integer)
-        WaitFor(Function() False, milliseconds)
-    End Sub
-
     ''' <summary>The texts of the message boxes shown so far; each is closed when it shows.</summary>
     Public ReadOnly MessageBoxes As New List(Of String)
 
@@ -61,10 +61,15 @@ Public Module Ui
         Dim timer As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each form In Application.OpenForms.Cast(Of Form)().ToList()
-                                       If form.GetType().Name = "MessageBoxForm" Then
-                                           MessageBoxes.Add(form.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form))
-                                           form.Close()
-                                       End If
+                                       Select Case form.GetType().Name
+                                           Case "MessageBoxForm"
+                                               MessageBoxes.Add(form.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(form))
+                                           Case "ThreadExceptionDialog" ' an unhandled exception fails the test, not hangs it
+                                               MessageBoxes.Add(form.Text)
+                                           Case Else
+                                               Continue For
+                                       End Select
+                                       form.Close()
                                    Next
                                End Sub
         timer.Start()
@@ -72,6 +77,7 @@ Public Module Ui
 
     ''' <summary>The Logger32 stand-in's window, late bound.</summary>
     Public Function Logger32() As Object
+        FindWindow(Nothing, "Logger32") ' the first call into user32 loads the stand-in
         Return Application.OpenForms("Logger32")
     End Function
 
@@ -79,13 +85,16 @@ Public Module Ui
 
     ''' <summary>
     ''' Starts the program as its own start does, runs the body once the main form is up, and
-    ''' then closes the main form as Exit does. The settings are set before the start.
+    ''' then closes the main form as Exit does. The logbook and the two eQSL toggles are set in
+    ''' the settings before the start.
     ''' </summary>
-    Public Sub RunProgram(body As Action(Of frmMain), Optional logbook As String = "logbook.adi")
+    Public Sub RunProgram(body As Action(Of frmMain), Optional logbook As String = "logbook.adi", Optional eQSLCheck As Boolean = False)
         MessageBoxes.Clear()
         Connected = False
         Logger32TextBoxhWnd = IntPtr.Zero
-        Program.Settings.adifFile = If(logbook = "", "", Path.Combine(Data, logbook))
+        Program.Settings.adifFile = Path.Combine(Data, logbook)
+        Program.Settings.EnableeQSLCheck = eQSLCheck
+        Program.Settings.EnableAutoDownload = False
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim main = Program.Forms.frmMain
         AddHandler main.Shown, Sub()

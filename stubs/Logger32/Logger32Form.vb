@@ -17,6 +17,7 @@ Public Class Logger32Form
     Private recordTarget As IntPtr    ' where records go, from message 2
 
     Public Sub New()
+        Name = "Logger32"
         Text = "Logger32"
         ClientSize = New Size(436, 240)
         Controls.AddRange(New Control() {Record, SendButton, LogButton, ClearButton, PostText, PostButton, Messages, sndText})
@@ -24,7 +25,7 @@ Public Class Logger32Form
         AddHandler ClearButton.Click, Sub() SetRecordText("<EOR>")
         AddHandler LogButton.Click, Sub() PostToClient(111, IntPtr.Zero)
         ' "wParam lParam", e.g. 99 1 or 105 1
-        AddHandler PostButton.Click, Sub() PostToClient(CInt(Val(PostText.Text)), New IntPtr(CInt(Val(Mid(PostText.Text, InStr(PostText.Text, " ") + 1)))))
+        AddHandler PostButton.Click, Sub() PostToClient(CInt(Split(PostText.Text)(0)), New IntPtr(CInt(Split(PostText.Text)(1))))
     End Sub
 
     Private Sub SetRecordText(text As String)
