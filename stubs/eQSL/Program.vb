@@ -1,7 +1,7 @@
 ' Stand-in for the eQSL web server. Usage: eQSL <folder> <port>
 ' Answers each GET on 127.0.0.1:<port>, as a proxy or a server, with the file of the folder
 ' that the last segment of the URL names, or with 404.
-Module Program
+Public Module Program
 
     Sub Main(args As String())
         Dim listener As New TcpListener(IPAddress.Loopback, CInt(args(1)))
