@@ -67,7 +67,7 @@ Partial Class frmSummary
         Me.Label4.ForeColor = System.Drawing.Color.Red
         Me.Label4.Location = New System.Drawing.Point(100, 9)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(46, 16)
+        Me.Label4.Size = New System.Drawing.Size(46, 20)
         Me.Label4.TabIndex = 3
         Me.Label4.Text = "Label4"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -78,7 +78,7 @@ Partial Class frmSummary
         Me.Label5.ForeColor = System.Drawing.Color.Green
         Me.Label5.Location = New System.Drawing.Point(100, 24)
         Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(46, 16)
+        Me.Label5.Size = New System.Drawing.Size(46, 20)
         Me.Label5.TabIndex = 4
         Me.Label5.Text = "Label5"
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
@@ -89,7 +89,7 @@ Partial Class frmSummary
         Me.Label6.ForeColor = System.Drawing.Color.Fuchsia
         Me.Label6.Location = New System.Drawing.Point(100, 39)
         Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(46, 16)
+        Me.Label6.Size = New System.Drawing.Size(46, 20)
         Me.Label6.TabIndex = 5
         Me.Label6.Text = "Label6"
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleRight

@@ -110,4 +110,15 @@ Public Module Ui
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
+    ' Answers the next file dialog with the file, as a user types it and presses Open.
+    Public Sub Answer(dialog As FileDialog, file As String)
+        Dim timer As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
+        AddHandler timer.Tick, Sub()
+                                   timer.Dispose()
+                                   Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                                   field("fileNameComboBox").Text = file
+                                   field("openSaveButton").PerformClick()
+                               End Sub
+    End Sub
+
 End Module
