@@ -38,7 +38,7 @@ Public Class frmCheckLocation
             .radDom.Visible = True
             If My.MySettings.Default.myCountry = "Dom" Then
                 .radDom.Checked = True
-            ElseIf My.MySettings.Default.myCountry = "DX" Then
+            ElseIf My.MySettings.Default.myCountry = "Dx" Then
                 .radDx.Checked = True
             End If
             ' A height of 157 is enough to reveal GroupBox2, which ends at 113 + 40 = 153.

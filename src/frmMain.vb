@@ -180,6 +180,7 @@ Public Class frmMain
         EnableAudioAlertToolStripMenuItem.Checked = My.Settings.EnableAudioAlert
         ToolStripMenuItem2.Checked = My.Settings.EnableeQSLCheck
         ToolStripMenuItem5.Checked = My.Settings.EnableAutoDownload
+        frmCheckLocation.Show()
         eQSLPath = My.Application.Info.DirectoryPath
         eQSLFile = eQSLPath & "\AGmemberlistdated.txt"
         ' Returning here also skips reading the logbook and the auto download, so the county lists
