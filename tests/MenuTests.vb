@@ -1,4 +1,4 @@
-''' <summary>The jobs of the context menu on Label5.</summary>
+''' <summary>The jobs of the context menu on Label5, and moving the window with it.</summary>
 Public Class MenuTests
 
     <Fact>
@@ -22,6 +22,30 @@ Public Class MenuTests
                                   Dim summary = Program.Forms.frmSummary
                                   Assert.True(summary.Visible)
                                   Assert.Equal({" 5", " 2", " 3"}, {summary.Label4.Text, summary.Label5.Text, summary.Label6.Text})
+                              End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub Select_wav_file_keeps_the_wav_that_the_test_entry_plays()
+        Dim wav = Path.Combine(Data, "alert.wav")
+        OnUi(Sub() RunProgram(Sub(main)
+                                  Answer(main.OpenFileDialog2, wav)
+                                  main.SelectWavFileToolStripMenuItem.PerformClick()
+                                  Assert.Equal(wav, main.TextBox4.Text)
+                                  Assert.Equal(wav, Program.Settings.audioFile)
+                                  main.ToolStripMenuItem6.PerformClick()
+                              End Sub))
+    End Sub
+
+    <Fact>
+    Public Sub Dragging_Label5_moves_the_window_and_keeps_its_place()
+        OnUi(Sub() RunProgram(Sub(main)
+                                  Dim start = main.Location
+                                  Dim raise = Sub(name As String, x As Integer, y As Integer) GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.Label5, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
+                                  raise("OnMouseDown", 10, 5)
+                                  raise("OnMouseMove", 60, 45)
+                                  Assert.Equal(New Point(start.X + 50, start.Y + 40), main.Location)
+                                  Assert.Equal(main.Location, Program.Settings.Location)
                               End Sub))
     End Sub
 
