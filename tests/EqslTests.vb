@@ -1,5 +1,3 @@
-Imports System.Net.Sockets
-
 ''' <summary>The eQSL user list, downloaded from the eQSL stand-in and looked up after each check.</summary>
 Public Class EqslTests
 

@@ -1,6 +1,3 @@
-Imports System.Collections.Concurrent
-Imports System.Runtime.ExceptionServices
-
 ''' <summary>
 ''' Runs every test on one thread that owns all the forms, as the program's own thread does, and
 ''' starts the program there through its own My.Application.
