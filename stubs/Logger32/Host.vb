@@ -7,21 +7,20 @@ Public Module Host
     ' Kept referenced so that the function pointers handed to user32 stay valid.
     Private ReadOnly calls As Call4() = {AddressOf FindWindow, AddressOf RegisterWindowMessage, AddressOf PostMessage, AddressOf SendMessage}
     Private ReadOnly names As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
-    Public Window As Logger32Form
 
     Public Sub Start(table As IntPtr)
         For i = 0 To 3
             Marshal.WriteIntPtr(table, i * IntPtr.Size, Marshal.GetFunctionPointerForDelegate(calls(i)))
         Next
-        Window = New Logger32Form()
+        Dim window As New Logger32Form()
         Dim delay = Val(Environ("LOGGER32_DELAY"))
         If delay <= 0 Then
-            Window.Show()
+            window.Show()
         Else
             Dim opener As New Timer With {.Interval = CInt(delay * 1000), .Enabled = True}
             AddHandler opener.Tick, Sub()
                                         opener.Dispose()
-                                        Window.Show()
+                                        window.Show()
                                     End Sub
         End If
     End Sub
