@@ -21,12 +21,10 @@ Public Class EqslTests
                                   Assert.Equal(File.ReadAllText(Path.Combine(folder, "AGMemberListDated.txt")), File.ReadAllText(ListFile))
                                   main.ToolStripMenuItem2.Checked = True
                                   main.EnableAutoTransferToolStripMenuItem.Checked = True
-                                  Logger32().Record.Text = "<CALL:4>W2AA <APP_COUNTRY:3>USA <STATE:2>MA <APP_CNTY:7>Suffolk <EOR>"
-                                  Logger32().SendButton.PerformClick()
+                                  Send("<CALL:4>W2AA <APP_COUNTRY:3>USA <STATE:2>MA <APP_CNTY:7>Suffolk <EOR>")
                                   Assert.True(WaitFor(Function() main.Label5.Text = "eQSL 2026-12-01"))
                                   Assert.Equal("<COMMENT: 15>eQSL 2026-12-01", Logger32().sndText.Text)
-                                  Logger32().Record.Text = "<CALL:4>W3BB <APP_COUNTRY:3>USA <STATE:2>MA <APP_CNTY:7>Suffolk <EOR>"
-                                  Logger32().SendButton.PerformClick()
+                                  Send("<CALL:4>W3BB <APP_COUNTRY:3>USA <STATE:2>MA <APP_CNTY:7>Suffolk <EOR>")
                                   Assert.True(WaitFor(Function() main.Label5.Text = "not eQSL user"))
                               End Sub))
     End Sub

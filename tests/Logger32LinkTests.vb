@@ -5,13 +5,6 @@ Public Class Logger32LinkTests
     Private Const NotConfirmed = "<CALL:6>KH6XYZ <APP_COUNTRY:16>Hawaiian Islands <STATE:2>HI <APP_CNTY:8>Honolulu <EOR>"
     Private Const NewCounty = "<CALL:4>W2AA <APP_COUNTRY:3>USA <STATE:2>NY <APP_CNTY:5>Kings <EOR>"
 
-    ''' <summary>Logger32 writes the record into the program's box, as its Send button does.</summary>
-    Private Shared Sub Send(record As String)
-        Logger32().Record.Text = record
-        Logger32().SendButton.PerformClick()
-        Application.DoEvents()
-    End Sub
-
     <Fact>
     Public Sub A_record_shows_its_county_and_whether_it_is_confirmed_and_sends_QSLMSG()
         OnUi(Sub() RunProgram(Sub(main)

@@ -78,6 +78,13 @@ Public Module Ui
         Return Application.OpenForms("Logger32")
     End Function
 
+    ''' <summary>Logger32 writes the record into the program's box, as its Send button does.</summary>
+    Public Sub Send(record As String)
+        Logger32().Record.Text = record
+        Logger32().SendButton.PerformClick()
+        Application.DoEvents()
+    End Sub
+
     Public ReadOnly Data As String = Path.Combine(Path.GetDirectoryName(GetType(Ui).Assembly.Location), "data")
 
     ''' <summary>
@@ -107,12 +114,14 @@ Public Module Ui
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
-    ' Answers the next file dialog with the file, as a user types it and presses Open.
+    ' Answers the next file dialog with the file, as a user types it and presses Open once the
+    ' dialog shows (the first one of a process can pump messages while it is built).
     Public Sub Answer(dialog As FileDialog, file As String)
         Dim timer As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
         AddHandler timer.Tick, Sub()
-                                   timer.Dispose()
                                    Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
+                                   If Not field("form").Visible Then Return
+                                   timer.Dispose()
                                    field("fileNameComboBox").Text = file
                                    field("openSaveButton").PerformClick()
                                End Sub
