@@ -9,6 +9,11 @@ Public Module Ui
 
     Private Function StartWorker() As Thread
         Dim thread As New Thread(Sub()
+                                     ' Each run of the tests starts from the default settings, not from those an earlier
+                                     ' run saved; here, where the program's own thread first reads them.
+                                     For Each setting As System.Configuration.SettingsProperty In Program.Settings.Properties
+                                         Program.Settings(setting.Name) = New System.Configuration.SettingsPropertyValue(setting).PropertyValue
+                                     Next
                                      StartCloser()
                                      For Each job In work.GetConsumingEnumerable()
                                          job()
@@ -114,16 +119,20 @@ Public Module Ui
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
-    ' Answers the next file dialog with the file, as a user types it and presses Open once the
-    ' dialog shows (the first one of a process can pump messages while it is built).
+    ' Answers the next file dialog with the file once the dialog shows (the first one of a
+    ' process can pump messages while it is built), as a user types its folder and presses Open,
+    ' then its name and Open: a dialog that opens in Mono's Desktop, as it does when the folder
+    ' it saved last is gone, takes no full path of a file.
     Public Sub Answer(dialog As FileDialog, file As String)
         Dim timer As New Windows.Forms.Timer With {.Interval = 200, .Enabled = True}
         AddHandler timer.Tick, Sub()
                                    Dim field = Function(name As String) GetType(FileDialog).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(dialog)
                                    If Not field("form").Visible Then Return
                                    timer.Dispose()
-                                   field("fileNameComboBox").Text = file
-                                   field("openSaveButton").PerformClick()
+                                   For Each typed In {Path.GetDirectoryName(file), Path.GetFileName(file)}
+                                       field("fileNameComboBox").Text = typed
+                                       field("openSaveButton").PerformClick()
+                                   Next
                                End Sub
     End Sub
 
