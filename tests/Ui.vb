@@ -5,9 +5,9 @@
 Public Module Ui
 
     Private ReadOnly work As New BlockingCollection(Of Action)()
-    Private ReadOnly worker As Thread = StartWorker()
 
-    Private Function StartWorker() As Thread
+    ' Starts the thread once, before the first test uses this module.
+    Sub New()
         Dim thread As New Thread(Sub()
                                      ' Each run of the tests starts from the default settings, not from those an earlier
                                      ' run saved; here, where the program's own thread first reads them.
@@ -22,8 +22,7 @@ Public Module Ui
         thread.IsBackground = True
         thread.SetApartmentState(ApartmentState.STA)
         thread.Start()
-        Return thread
-    End Function
+    End Sub
 
     Private stuck As Boolean
 
