@@ -41,8 +41,8 @@ Public Class frmCheckLocation
             ElseIf My.MySettings.Default.myCountry = "Dx" Then
                 .radDx.Checked = True
             End If
-            ' A height of 157 is enough to reveal GroupBox2, which ends at 113 + 40 = 153.
-            .Height = 157
+            ' A client height of 157 is enough to reveal GroupBox2, which ends at 113 + 40 = 153.
+            .ClientSize = New Size(.ClientSize.Width, 157)
         End With
     End Sub
 

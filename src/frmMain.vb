@@ -101,7 +101,7 @@ Public Class frmMain
                     ' here, so the next contact in that county reports "Not confirmed". Clearing
                     ' flagNew stops a repeated 111 from counting it twice.
                     If flagNew Then
-                        tempCNTYnotcfmed = tempCNTYnotcfmed & strCNTYfromL32
+                        tempCNTYnotcfmed = tempCNTYnotcfmed & strCNTYfromL32 & vbNewLine
                         totalNotCfmed = totalNotCfmed + 1
                         ToolTip1.SetToolTip(Label4, "Cfmed:" & Str(totalCfmed) & "  not Cfmed:" & Str(totalNotCfmed) & "  " & Path.GetFileName(fileName))
                     End If
@@ -300,13 +300,13 @@ Public Class frmMain
     ''' </summary>
     Private Sub CheckCNTY()
         flagNew = False
-        If InStr(tempCNTYcfmed, strCNTYfromL32) Then
+        If InStr(tempCNTYcfmed, strCNTYfromL32 & vbNewLine) Then
 
             frmSub.Label1.Text = strCNTYfromL32
             frmSub.Label2.Text = "Confirmed"
 
         Else
-            If InStr(tempCNTYnotcfmed, strCNTYfromL32) Then
+            If InStr(tempCNTYnotcfmed, strCNTYfromL32 & vbNewLine) Then
 
                 frmSub.Label1.Text = strCNTYfromL32
                 frmSub.Label2.Text = "Not confirmed"
@@ -335,6 +335,7 @@ Public Class frmMain
     End Sub
 
     Private Sub checkEQSL()
+        If Not File.Exists(eQSLFile) Then Exit Sub
 
         flagUser = False
         tempString = ""
@@ -636,10 +637,14 @@ Public Class frmMain
 
     Private Sub Download()
         Dim webClient As New System.Net.WebClient
-        ' Overwrites the member list in place, and the call blocks the UI until the download
-        ' finishes.
-        webClient.DownloadFile("http://www.eqsl.cc/qslcard/DownloadedFiles/AGMemberListDated.txt", eQSLFile)
-        Label4.Text = "eQSL user list downloaded"
+        ' Overwrites the member list once all of it has arrived, so a failed download keeps the
+        ' old one; the call blocks the UI until the download finishes.
+        Try
+            File.WriteAllBytes(eQSLFile, webClient.DownloadData("http://www.eqsl.cc/qslcard/DownloadedFiles/AGMemberListDated.txt"))
+            Label4.Text = "eQSL user list downloaded"
+        Catch ex As Exception
+            Label4.Text = "eQSL user list download failed"
+        End Try
 
 
     End Sub

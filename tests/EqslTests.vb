@@ -26,6 +26,11 @@ Public Class EqslTests
                                   Assert.Equal("<COMMENT: 15>eQSL 2026-12-01", Logger32().sndText.Text)
                                   Send("<CALL:4>W3BB <APP_COUNTRY:3>USA <STATE:2>MA <APP_CNTY:7>Suffolk <EOR>")
                                   Assert.True(WaitFor(Function() main.Label5.Text = "not eQSL user"))
+                                  ' A download that fails says so and keeps the list.
+                                  File.Delete(Path.Combine(folder, "AGMemberListDated.txt"))
+                                  main.ToolStripMenuItem3.PerformClick()
+                                  Assert.Equal("eQSL user list download failed", main.Label4.Text)
+                                  Assert.True(File.Exists(ListFile))
                               End Sub))
     End Sub
 
@@ -35,6 +40,11 @@ Public Class EqslTests
         OnUi(Sub() RunProgram(Sub(main)
                                   Assert.Equal({"AGMemberListDated.txt not found" & vbNewLine & "Download AGMemberListDated.txt then reopen CheckCNTY"}, MessageBoxes)
                                   Assert.Equal("", main.TextBox1.Text)
+                                  ' The lookup after a check finds no list and leaves the label as it is.
+                                  Send("<CALL:4>W2AA <APP_COUNTRY:3>USA <STATE:2>MA <APP_CNTY:7>Suffolk <EOR>")
+                                  WaitFor(Function() False, 1500)
+                                  Assert.Equal(1, MessageBoxes.Count)
+                                  Assert.Equal("CheckCNTY", main.Label5.Text)
                               End Sub, eQSLCheck:=True))
     End Sub
 

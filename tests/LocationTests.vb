@@ -36,6 +36,7 @@ Public Class LocationTests
                                   Assert.True(dialog.radDx.Checked)
                                   Assert.True(dialog.radRoving.Checked)
                                   Assert.False(dialog.btnChangeLocation.Visible)
+                                  Assert.True(dialog.ClientSize.Height >= dialog.GroupBox2.Bottom)
                               End Sub))
     End Sub
 

@@ -22,6 +22,11 @@ Public Class Logger32LinkTests
                                   Send(NewCounty)
                                   Assert.Equal({"NY,Kings", "New county !!!"}, {popup.Label1.Text, popup.Label2.Text})
                                   Assert.Equal("<QSLMSG: 14>New county !!!", Logger32().sndText.Text)
+                                  ' A county whose name begins a confirmed or a not confirmed one of its state is new.
+                                  Send("<CALL:4>K4GA <APP_COUNTRY:3>USA <STATE:2>GA <APP_CNTY:4>Clay <EOR>")
+                                  Assert.Equal("New county !!!", popup.Label2.Text)
+                                  Send("<CALL:4>N5TX <APP_COUNTRY:3>USA <STATE:2>TX <APP_CNTY:4>Jack <EOR>")
+                                  Assert.Equal("New county !!!", popup.Label2.Text)
                               End Sub))
     End Sub
 
@@ -55,7 +60,7 @@ Public Class Logger32LinkTests
         OnUi(Sub() RunProgram(Sub(main)
                                   Send(NewCounty)
                                   Logger32().LogButton.PerformClick()
-                                  Assert.True(WaitFor(Function() main.ToolTip1.GetToolTip(main.Label4) = "Cfmed: 2  not Cfmed: 4  logbook.adi"))
+                                  Assert.True(WaitFor(Function() main.ToolTip1.GetToolTip(main.Label4) = "Cfmed: 3  not Cfmed: 4  logbook.adi"))
                                   Assert.Equal(" 4", Program.Forms.frmSummary.Label6.Text)
                                   Logger32().ClearButton.PerformClick()
                                   Send(NewCounty)

@@ -21,7 +21,7 @@ Public Class MenuTests
                                   main.ToolStripMenuItem4.PerformClick()
                                   Dim summary = Program.Forms.frmSummary
                                   Assert.True(summary.Visible)
-                                  Assert.Equal({" 5", " 2", " 3"}, {summary.Label4.Text, summary.Label5.Text, summary.Label6.Text})
+                                  Assert.Equal({" 6", " 3", " 3"}, {summary.Label4.Text, summary.Label5.Text, summary.Label6.Text})
                               End Sub))
     End Sub
 

@@ -14,9 +14,9 @@ Public Class StartTests
     Public Sub Start_reads_the_logbook_into_the_confirmed_and_not_confirmed_lists()
         OnUi(Sub() RunProgram(Sub(main)
                                   Assert.Equal("Check file created", main.Label4.Text)
-                                  Assert.Equal("AK,Anchorage" & vbCrLf & "MA,Suffolk" & vbCrLf, main.TextBox1.Text)
-                                  Assert.Equal("CT,Hartford" & vbCrLf & "HI,Honolulu" & vbCrLf & "TX,Bell" & vbCrLf, main.TextBox2.Text)
-                                  Assert.Equal("Cfmed: 2  not Cfmed: 3  logbook.adi", main.ToolTip1.GetToolTip(main.Label4))
+                                  Assert.Equal("AK,Anchorage" & vbCrLf & "MA,Suffolk" & vbCrLf & "GA,Clayton" & vbCrLf, main.TextBox1.Text)
+                                  Assert.Equal("CT,Hartford" & vbCrLf & "HI,Honolulu" & vbCrLf & "TX,Jackson" & vbCrLf, main.TextBox2.Text)
+                                  Assert.Equal("Cfmed: 3  not Cfmed: 3  logbook.adi", main.ToolTip1.GetToolTip(main.Label4))
                               End Sub))
     End Sub
 
