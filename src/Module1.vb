@@ -31,7 +31,7 @@ Module Module1
         ' A null class name makes the match depend only on the window title "Logger32".
         L32hWnd = FindWindow(classname, windowname)
         With frmMain
-            If L32hWnd = CType(0, IntPtr) Then
+            If L32hWnd = IntPtr.Zero Then
                 .Label5.Text = "Logger32 not found"
                 .Timer.Interval = isLogger32There
                 .Timer.Enabled = True
@@ -46,7 +46,7 @@ Module Module1
                 L32Msg = RegisterWindowMessage(windowname)
                 ' PostMessage does not wait. GhW must already hold this program's window handle
                 ' for Logger32 to reply to it.
-                PostMessage(L32hWnd, L32Msg, CType(1, IntPtr), GhW)
+                PostMessage(L32hWnd, L32Msg, 1, GhW)
                 frmMain.Label2.Text = "Attempting connection with " & tBuffer ' connects to Logger32 per call above...both go to Logger32...Logger32 1 is for CheckCntry
             End If
         End With

@@ -10,9 +10,9 @@ Public Class frmCheckLocation
         frmMain.lblCPMTimer.Text = "000:00:00"
         frmMain.TimerCPM.Enabled = True
         frmMain.lblSprintTimer.Text = "000:00:00"
-        Me.Top = CSng(My.MySettings.Default.lastTop)
+        Me.Top = My.MySettings.Default.lastTop
         ' Places the form past the band label, for example 109 + 10 = 119 with the designer width.
-        Me.Left = CSng(Me.lblBand.Width + 10)
+        Me.Left = Me.lblBand.Width + 10
         My.MySettings.Default.activeParticipation = "SPRINT"
         frmMain.radSPRINT.Checked = True
         Me.Visible = False
