@@ -54,7 +54,7 @@ Module Module1
 
     ''' <summary>
     ''' frmCheckLocation calls this after each Dom/Dx choice. No list in this program depends on
-    ''' that choice, so this is the smallest member its callers need and does nothing.
+    ''' that choice, so it does nothing.
     ''' </summary>
     Public Sub swapList(ByVal listIndex As Integer)
     End Sub
